@@ -27,7 +27,7 @@ Public Class AutoDLLoad
             End
         Else
             InstallPath = args(0)
-            InstallPath = InstallPath.Substring(0, InStrRev(InstallPath, "\"))
+            InstallPath = InstallPath.Substring(0, InStrRev(InstallPath, IO.Path.DirectorySeparatorChar))
             ' Unless args(1) is "Farm Land", only the "-U" mode is accepted.
             If args(1) <> "Farm Land" Then
                 If args(3) <> "-U" Then
@@ -90,11 +90,11 @@ Public Class AutoDLLoad
 
                     ' sGridRow is shared across the recursion, so a later "Applications" row takes
                     ' the most recently matched version name, e.g. "R18.2".
-                    If SubKeyName Like SearchStr Then
+                    If UCase(SubKeyName) Like SearchStr Then
                         sGridRow(0) = SubKeyName
                     End If
 
-                    If SubKeyName Like SearchProductName Then
+                    If UCase(SubKeyName) Like UCase(SearchProductName) Then
                         sGridRow(1) = Path + SubKeyName
                         sGridRow(2) = InstallKey
                         DataGridView1.Rows.Add(sGridRow)
@@ -194,7 +194,7 @@ Public Class AutoDLLoad
         Dim i As Integer
         ' UBound of an empty array is -1, so the loop is skipped and False is returned.
         For i = 0 To UBound(InstallVersions)
-            If ACADVersionKey = InstallVersions(i) Then
+            If UCase(ACADVersionKey) = UCase(InstallVersions(i)) Then
                 Return True
             End If
         Next

@@ -8,7 +8,7 @@ Public Class AutoDLLoadTests
     Implements IDisposable
 
     Const AutoCAD As String = "Software\Autodesk\AutoCAD\"
-    ReadOnly Releases As String() = {"R97.1"}
+    ReadOnly Releases As String() = {"R97.1", "R97.3", "R96.1"}
 
     Public Sub New()
         For Each release In Releases
@@ -49,5 +49,31 @@ Public Class AutoDLLoadTests
     Public Sub BadArgumentsShowSyntaxErrorAndWriteNothing(ParamArray args As String())
         Assert.Null(Run(5, args)) ' the Syntax error box holds the program open
         Assert.Null(Entry("R97.1"))
+    End Sub
+
+    <Fact>
+    Public Sub InstallWritesEntryUnderListedReleasesOnly()
+        Assert.Equal(0, Run(60, "Farm Land", "Tool.dll", "-I", "R97"))
+        For Each release In {"R97.1", "R97.3"}
+            Using key = Entry(release)
+                Assert.NotNull(key)
+                Assert.Equal("Tool.dll from www.dltools.example", key.GetValue("DESCRIPTION"))
+                Assert.Equal(2, key.GetValue("LOADCTRLS"))
+                Assert.Equal(1, key.GetValue("MANAGED"))
+                Assert.Equal(Path.Combine(Path.GetDirectoryName(Exe), "Tool.dll"), key.GetValue("LOADER"))
+            End Using
+        Next
+        Assert.Null(Entry("R96.1"))
+    End Sub
+
+    <Fact>
+    Public Sub UninstallRemovesEntryUnderListedReleasesOnly()
+        Assert.Equal(0, Run(60, "Farm Land", "Tool.dll", "-I", "R96,R97"))
+        Assert.Equal(0, Run(60, "x", "Tool.dll", "-U", "R97"))
+        Assert.Null(Entry("R97.1"))
+        Assert.Null(Entry("R97.3"))
+        Assert.NotNull(Entry("R96.1"))
+        Assert.Equal(0, Run(60, "x", "Tool.dll", "-U", "R97"))
+        Assert.NotNull(Entry("R96.1"))
     End Sub
 End Class
