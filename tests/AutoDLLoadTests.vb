@@ -43,12 +43,20 @@ Public Class AutoDLLoadTests
         Return Registry.CurrentUser.OpenSubKey(AutoCAD & release & "\ACAD-1:409\Applications\GARNERIXTool")
     End Function
 
+    ' Closes the key it opens: Mono keeps a key that stays open as it was, so a later look would
+    ' not see the program's changes.
+    Private Shared Function Installed(release As String) As Boolean
+        Using key = Entry(release)
+            Return key IsNot Nothing
+        End Using
+    End Function
+
     <Theory>
     <InlineData("Other", "Tool.dll", "-I", "R97")>
     <InlineData("Farm Land", "Tool.dll", "-I")>
     Public Sub BadArgumentsShowSyntaxErrorAndWriteNothing(ParamArray args As String())
         Assert.Null(Run(5, args)) ' the Syntax error box holds the program open
-        Assert.Null(Entry("R97.1"))
+        Assert.False(Installed("R97.1"))
     End Sub
 
     <Fact>
@@ -63,17 +71,17 @@ Public Class AutoDLLoadTests
                 Assert.Equal(Path.Combine(Path.GetDirectoryName(Exe), "Tool.dll"), key.GetValue("LOADER"))
             End Using
         Next
-        Assert.Null(Entry("R96.1"))
+        Assert.False(Installed("R96.1"))
     End Sub
 
     <Fact>
     Public Sub UninstallRemovesEntryUnderListedReleasesOnly()
         Assert.Equal(0, Run(60, "Farm Land", "Tool.dll", "-I", "R96,R97"))
         Assert.Equal(0, Run(60, "x", "Tool.dll", "-U", "R97"))
-        Assert.Null(Entry("R97.1"))
-        Assert.Null(Entry("R97.3"))
-        Assert.NotNull(Entry("R96.1"))
+        Assert.False(Installed("R97.1"))
+        Assert.False(Installed("R97.3"))
+        Assert.True(Installed("R96.1"))
         Assert.Equal(0, Run(60, "x", "Tool.dll", "-U", "R97"))
-        Assert.NotNull(Entry("R96.1"))
+        Assert.True(Installed("R96.1"))
     End Sub
 End Class
