@@ -110,6 +110,7 @@ Public Class AutoDLLoad
                 Next
 
             End If
+            AppDataKey.Close()
 
 
         Catch ex As Exception
@@ -145,7 +146,7 @@ Public Class AutoDLLoad
                     ApplicationPath = row.Cells(1).Value
                     ApplicationKey = row.Cells(2).Value
                     AppDataKey = Registry.CurrentUser.OpenSubKey(ApplicationPath, True)
-                    AppDataKey.CreateSubKey(ApplicationKey)
+                    AppDataKey.CreateSubKey(ApplicationKey).Close()
                     AppDataKey.Close()
 
                     AppDataKey = Registry.CurrentUser.OpenSubKey(ApplicationPath + "\\" + ApplicationKey, True)
