@@ -129,10 +129,10 @@ Public Class AutoDLLoad
 
         Dim row As DataGridViewRow
 
-        Dim VBAArg As String = InstallApp + " from www.dltools.example"
-        Dim VBAArg1 As Integer = 2
-        Dim VBAArg2 As Integer = 1
-        Dim VBAArg3 As String = InstallPath + InstallApp
+        Dim Description As String = InstallApp + " from www.dltools.example"
+        Dim LoadCtrls As Integer = 2
+        Dim Managed As Integer = 1
+        Dim Loader As String = InstallPath + InstallApp
 
         Dim ProductVersion, ApplicationPath, ApplicationKey As String
         Dim AppDataKey As RegistryKey
@@ -151,10 +151,10 @@ Public Class AutoDLLoad
 
                     AppDataKey = Registry.CurrentUser.OpenSubKey(ApplicationPath + "\\" + ApplicationKey, True)
 
-                    AppDataKey.SetValue("DESCRIPTION", VBAArg)
-                    AppDataKey.SetValue("LOADCTRLS", VBAArg1)
-                    AppDataKey.SetValue("MANAGED", VBAArg2)
-                    AppDataKey.SetValue("LOADER", VBAArg3)
+                    AppDataKey.SetValue("DESCRIPTION", Description)
+                    AppDataKey.SetValue("LOADCTRLS", LoadCtrls)
+                    AppDataKey.SetValue("MANAGED", Managed)
+                    AppDataKey.SetValue("LOADER", Loader)
 
                     AppDataKey.Close()
                 End If
