@@ -70,7 +70,7 @@ Public Class AutoDLLoad
     Public Sub Search(ByVal Path As String, ByVal SearchStr As String)
 
         Dim AppDataKey As RegistryKey = Registry.CurrentUser.OpenSubKey(Path, True)
-        Dim Info, ValueName, SubKeyName, P As String
+        Dim ValueName, SubKeyName As String
 
         ' A missing key leaves AppDataKey as Nothing, and the empty Catch turns that branch into
         ' no rows.
@@ -79,7 +79,6 @@ Public Class AutoDLLoad
 
             ' Get all the values
             For Each ValueName In AppDataKey.GetValueNames()
-                Info = ValueName & " = " & AppDataKey.GetValue(ValueName)
                 ListBox1.Items.Add(ValueName & " = " & AppDataKey.GetValue(ValueName))
                 cnt = cnt + 1
             Next ValueName
@@ -104,8 +103,7 @@ Public Class AutoDLLoad
                     ListBox1.Items.Add("")
                     ListBox1.Items.Add(Path + SubKeyName)
 
-                    P = Path + SubKeyName + "\\"
-                    Search(P, SearchStr)
+                    Search(Path + SubKeyName + "\\", SearchStr)
                     cnt = cnt + 1
                 Next
 
