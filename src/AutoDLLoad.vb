@@ -11,7 +11,7 @@ Public Class AutoDLLoad
     ''' </summary>
     Public InstallVersions As String() = If(MyArgs.Length > 4, MyArgs(4).Split(","c), New String() {})
 
-    Dim Path As String = "Software\\Autodesk\\AutoCAD\\"
+    Dim Path As String = "Software\Autodesk\AutoCAD\"
     Dim SearchProductName As String = "Applications"
     Dim SearchStr As String = "*R##.#"
 
@@ -103,7 +103,7 @@ Public Class AutoDLLoad
                     ListBox1.Items.Add("")
                     ListBox1.Items.Add(Path + SubKeyName)
 
-                    Search(Path + SubKeyName + "\\", SearchStr)
+                    Search(Path + SubKeyName + "\", SearchStr)
                     cnt = cnt + 1
                 Next
 
@@ -147,7 +147,7 @@ Public Class AutoDLLoad
                     AppDataKey.CreateSubKey(ApplicationKey).Close()
                     AppDataKey.Close()
 
-                    AppDataKey = Registry.CurrentUser.OpenSubKey(ApplicationPath + "\\" + ApplicationKey, True)
+                    AppDataKey = Registry.CurrentUser.OpenSubKey(ApplicationPath + "\" + ApplicationKey, True)
 
                     AppDataKey.SetValue("DESCRIPTION", Description)
                     AppDataKey.SetValue("LOADCTRLS", LoadCtrls)
